@@ -155,6 +155,7 @@ Partial Class Form1
         '
         'ListBox1
         '
+        Me.ListBox1.BackColor = System.Drawing.SystemColors.Window
         Me.ListBox1.Enabled = False
         Me.ListBox1.Font = New System.Drawing.Font("Times New Roman", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ListBox1.FormattingEnabled = True
@@ -369,6 +370,7 @@ Partial Class Form1
         '
         'ListBox4
         '
+        Me.ListBox4.BackColor = System.Drawing.SystemColors.Window
         Me.ListBox4.Enabled = False
         Me.ListBox4.Font = New System.Drawing.Font("Times New Roman", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ListBox4.FormattingEnabled = True
@@ -436,6 +438,7 @@ Partial Class Form1
         '
         'Button7
         '
+        Me.Button7.BackColor = System.Drawing.SystemColors.Control
         Me.Button7.Enabled = False
         Me.Button7.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button7.Location = New System.Drawing.Point(15, 33)
@@ -473,6 +476,7 @@ Partial Class Form1
         '
         'Button8
         '
+        Me.Button8.BackColor = System.Drawing.SystemColors.Control
         Me.Button8.Enabled = False
         Me.Button8.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button8.Location = New System.Drawing.Point(229, 33)

@@ -316,13 +316,13 @@ Salir:
             TextBox2.Text = Palabras(Palabras.Length - 1)
             ListBox5.Items.Add(TextBox2.Text)
         Next
-        ' The three checks run in turn and the last match wins, so Gb overrides Mb. At exactly
-        ' 1024 Kb neither of the first two matches, and TotalTamaño2 keeps its previous text.
+        ' The three checks run in turn and the last match wins, so Gb overrides Mb. Exactly
+        ' 1024 Kb is shown in Kb, as getTamFile does.
         ' Example: 3,145,728 bytes is 3072 Kb, shown as "3.00 Mb".
         If TotalTamaño / 1024 > 1024 Then
             TotalTamaño2 = FormatNumber((TotalTamaño / 1024 / 1024), 2) & " Mb"
         End If
-        If TotalTamaño / 1024 < 1024 Then
+        If TotalTamaño / 1024 <= 1024 Then
             TotalTamaño2 = FormatNumber((TotalTamaño / 1024), 2) & " Kb"
         End If
         If TotalTamaño / 1024 > (1024 * 1024) Then
@@ -362,7 +362,7 @@ Salir:
         If (s / 1024) > 1024 Then
             ST = FormatNumber((s / 1024 / 1024), 2) & " Mb"
         End If
-        If (s / 1024) < 1024 Then
+        If (s / 1024) <= 1024 Then
             ST = FormatNumber((s / 1024), 2) & " Kb"
         End If
         If (s / 1024) > 1024 * 1024 Then

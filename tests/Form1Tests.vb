@@ -1,0 +1,113 @@
+Imports System.IO
+Imports System.Reflection
+Imports ParacetamolDK
+Imports Xunit
+
+''' <summary>
+''' Runs Form1 through its own handlers. A drive root such as "E:\" is the folder "E:" of a fresh
+''' working directory (MONO_IOMAP=all), and each message box the code opens is answered.
+''' </summary>
+Public Class Form1Tests
+    Implements IDisposable
+
+    Private ReadOnly Ventana As Form1
+    Private ReadOnly Mensajes As New List(Of String)
+    Private WithEvents Respuesta As New Timer With {.Interval = 50, .Enabled = True}
+
+    Public Sub New()
+        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Ventana = New Form1
+        Ventana.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Respuesta.Dispose()
+        Ventana.Dispose()
+    End Sub
+
+    Private Sub Responder(sender As Object, e As EventArgs) Handles Respuesta.Tick
+        For Each abierta As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If abierta.GetType().Name = "MessageBoxForm" Then
+                Mensajes.Add(abierta.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(abierta))
+                abierta.Close()
+            End If
+        Next
+    End Sub
+
+    Private Function Control(nombre As String) As Object
+        Return Ventana.Controls(nombre)
+    End Function
+
+    Private Shared Sub Archivo(ruta As String, bytes As Integer)
+        Directory.CreateDirectory(Path.GetDirectoryName(Path.GetFullPath(ruta)))
+        File.WriteAllBytes(ruta, New Byte(bytes - 1) {})
+    End Sub
+
+    Private Function Nombres(lista As String) As IEnumerable(Of String)
+        Return CType(Control(lista), ListBox).Items.Cast(Of String).Select(Function(r) Path.GetFileName(r)).OrderBy(Function(n) n)
+    End Function
+
+    Private Sub ElegirUnidad(unidad As String)
+        Control("ComboBox1").Items.Add(unidad)
+        Control("ComboBox1").SelectedItem = unidad
+    End Sub
+
+    Private Sub DobleClic(lista As ListBox)
+        GetType(Control).GetMethod("OnMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lista, {New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub ElegirUnidad_ListaYMideLaUnidad()
+        Archivo("E:/a.txt", 1000) : Archivo("E:/b.txt", 2000) : Archivo("E:/c.txt", 3000)
+        Archivo("E:/Docs/carta.txt", 4000) : Archivo("E:/Fotos/Viaje/f1.jpg", 5000)
+
+        ElegirUnidad("E:\")
+
+        Assert.Equal({"Docs", "Fotos"}, Nombres("ListBox1"))
+        Assert.Equal({"a.txt", "b.txt", "c.txt"}, Nombres("ListBox4"))
+        Assert.Equal("2", Control("Label8").Text)
+        Assert.Equal("3", Control("Label10").Text)
+        Assert.Equal(FormatNumber(6000 / 1024, 2) & " Kb", Control("Label11").Text)
+        Assert.Equal(FormatNumber(15000 / 1024, 2) & " Kb", Control("Label17").Text)
+        Assert.Equal("0 Min en Escaneo Rapido", Control("Label13").Text)
+        Assert.Equal("0 Min en Escaneo Total", Control("Label19").Text)
+        Assert.True(Control("Button7").Enabled)
+        Assert.Empty(Mensajes)
+    End Sub
+
+    <Fact>
+    Public Sub ElegirUnidad_1024KbSeMuestraEnKbYLaUnidadCNoSeTrata()
+        Archivo("E:/a.txt", 10) : Archivo("F:/a.txt", 524288) : Archivo("F:/b.txt", 524288)
+        Directory.CreateDirectory("C:")
+        ElegirUnidad("E:\")
+
+        ElegirUnidad("F:\")
+        Assert.Equal(FormatNumber(1024, 2) & " Kb", Control("Label11").Text)
+        Assert.Equal(FormatNumber(1024, 2) & " Kb", Control("Label17").Text)
+        Assert.True(Control("Button7").Enabled)
+
+        ElegirUnidad("C:\")
+        Assert.False(Control("Button7").Enabled)
+        Assert.False(Control("ListBox1").Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub DobleClicEnCarpeta_ListaEsaCarpeta()
+        Archivo("E:/a.txt", 10) : Archivo("E:/Docs/carta.txt", 2048)
+        ElegirUnidad("E:\")
+
+        Dim carpetas As ListBox = Control("ListBox1")
+        Dim docs As String = carpetas.Items(0)
+        carpetas.SelectedIndex = 0
+        DobleClic(carpetas)
+        Assert.Equal(docs, Control("Label6").Text)
+        Assert.Equal("1", Control("Label10").Text)
+        Assert.Equal({"carta.txt"}, Nombres("ListBox4"))
+        Assert.Equal(FormatNumber(2, 2) & " Kb", Control("Label17").Text)
+
+        carpetas.SelectedIndex = -1
+        DobleClic(carpetas)
+        Assert.Equal({"no hay archivos ocultos en esta unidad E:\Recuperado"}, Mensajes)
+        Assert.Equal("Imposible Calcular", Control("Label17").Text)
+    End Sub
+End Class
