@@ -135,12 +135,12 @@ Public Class Form1
                                 ' "E:\*.lnk" are formed.
                                 Shell("cmd.exe /cAttrib /d /s -r -h -s " & Chr(34) & Unidad & "*" & Chr(34), AppWinStyle.Hide)
                                 Shell("cmd.exe /cif exist " & Chr(34) & Unidad & "*.lnk" & Chr(34) & " del /f /s /q " & Chr(34) & Unidad & "*.lnk" & Chr(34), AppWinStyle.Hide)
-                                Shell("cmd.exe /cif exist " & Unidad & "desktop.ini del /f /s /q " & Chr(34) & Unidad & "desktop.ini", AppWinStyle.Hide)
-                                Shell("cmd.exe /cif exist " & Unidad & "IndexerVolumeGuid del /f /s /q " & Chr(34) & Unidad & "IndexerVolumeGuid", AppWinStyle.Hide)
+                                Shell("cmd.exe /cif exist " & Chr(34) & Unidad & "desktop.ini" & Chr(34) & " del /f /s /q " & Chr(34) & Unidad & "desktop.ini" & Chr(34), AppWinStyle.Hide)
+                                Shell("cmd.exe /cif exist " & Chr(34) & Unidad & "IndexerVolumeGuid" & Chr(34) & " del /f /s /q " & Chr(34) & Unidad & "IndexerVolumeGuid" & Chr(34), AppWinStyle.Hide)
                                 Shell("cmd.exe /cif exist " & Chr(34) & Unidad & "*.trashes" & Chr(34) & " del /f /s /q " & Chr(34) & Unidad & "*.trashes" & Chr(34), AppWinStyle.Hide)
-                                Shell("cmd.exe /cif exist " & Unidad & "autorun.inf  del /f /s /q " & Chr(34) & Unidad & "autorun.inf ", AppWinStyle.Hide)
+                                Shell("cmd.exe /cif exist " & Chr(34) & Unidad & "autorun.inf" & Chr(34) & " del /f /s /q " & Chr(34) & Unidad & "autorun.inf" & Chr(34), AppWinStyle.Hide)
                                 Shell("cmd.exe /cif exist " & Chr(34) & Unidad & "*.tmp" & Chr(34) & " del /f /s /q " & Chr(34) & Unidad & "*.tmp" & Chr(34), AppWinStyle.Hide)
-                                Shell("cmd.exe /cif exist " & Unidad & "Thumbs.db  del /f /s /q " & Chr(34) & Unidad & "Thumbs.db ", AppWinStyle.Hide)
+                                Shell("cmd.exe /cif exist " & Chr(34) & Unidad & "Thumbs.db" & Chr(34) & " del /f /s /q " & Chr(34) & Unidad & "Thumbs.db" & Chr(34), AppWinStyle.Hide)
                                 MsgBox("Se ha Desinfectado de Archivos dañinos la memoria " & Unidad)
                             End If
                         End If
@@ -305,14 +305,14 @@ Salir:
         Next
         For a As Integer = 0 To ListBox2.Items.Count - 1
             TextBox1.Text = ListBox2.Items(a)
-            Palabras = Split(TextBox1.Text, "\", , CompareMethod.Binary)
+            Palabras = Split(TextBox1.Text, IO.Path.DirectorySeparatorChar, , CompareMethod.Binary)
             TextBox2.Text = Palabras(Palabras.Length - 1)
             ListBox4.Items.Add(TextBox2.Text)
         Next
 
         For B As Integer = 0 To ListBox1.Items.Count - 1
             TextBox1.Text = ListBox1.Items(B)
-            Palabras = Split(TextBox1.Text, "\", , CompareMethod.Binary)
+            Palabras = Split(TextBox1.Text, IO.Path.DirectorySeparatorChar, , CompareMethod.Binary)
             TextBox2.Text = Palabras(Palabras.Length - 1)
             ListBox5.Items.Add(TextBox2.Text)
         Next
@@ -653,7 +653,7 @@ Salir:
         Next
         For a As Integer = 0 To ListBox2.Items.Count - 1
             TextBox1.Text = ListBox2.Items(a)
-            Palabras = Split(TextBox1.Text, "\", , CompareMethod.Binary)
+            Palabras = Split(TextBox1.Text, IO.Path.DirectorySeparatorChar, , CompareMethod.Binary)
             TextBox2.Text = Palabras(Palabras.Length - 1)
             ListBox4.Items.Add(TextBox2.Text)
         Next
@@ -662,7 +662,7 @@ Salir:
         Next
         For b As Integer = 0 To ListBox1.Items.Count - 1
             TextBox1.Text = ListBox1.Items(b)
-            Palabras = Split(TextBox1.Text, "\", , CompareMethod.Binary)
+            Palabras = Split(TextBox1.Text, IO.Path.DirectorySeparatorChar, , CompareMethod.Binary)
             TextBox2.Text = Palabras(Palabras.Length - 1)
             ListBox5.Items.Add(TextBox2.Text)
         Next
@@ -688,7 +688,7 @@ Salir:
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         For D As Integer = 0 To ListBox2.Items.Count - 1
             TextBox1.Text = ListBox2.Items(D)
-            Palabras = Split(TextBox1.Text, "\", , CompareMethod.Binary)
+            Palabras = Split(TextBox1.Text, IO.Path.DirectorySeparatorChar, , CompareMethod.Binary)
             TextBox2.Text = Palabras(Palabras.Length - 1)
             ListBox4.Items.Add(TextBox2.Text)
         Next

@@ -23,6 +23,7 @@ Public Class Form1Tests
     Public Sub Dispose() Implements IDisposable.Dispose
         Respuesta.Dispose()
         Ventana.Dispose()
+        Directory.Delete(Environment.CurrentDirectory, True)
     End Sub
 
     Private Sub Responder(sender As Object, e As EventArgs) Handles Respuesta.Tick
@@ -50,6 +51,19 @@ Public Class Form1Tests
     Private Sub ElegirUnidad(unidad As String)
         Control("ComboBox1").Items.Add(unidad)
         Control("ComboBox1").SelectedItem = unidad
+    End Sub
+
+    Private Shared Function Contenido(carpeta As String) As String()
+        Return Directory.GetFileSystemEntries(carpeta, "*", SearchOption.AllDirectories).Select(Function(r) r.Substring(carpeta.Length + 1)).OrderBy(Function(n) n, StringComparer.Ordinal).ToArray()
+    End Function
+
+    ''' <summary>Shell returns before cmd.exe is done: waits for the drive to hold what is expected.</summary>
+    Private Shared Sub EsperarContenido(carpeta As String, esperado As String())
+        Dim limite = Now.AddSeconds(20)
+        While Not Contenido(carpeta).SequenceEqual(esperado) AndAlso Now < limite
+            Threading.Thread.Sleep(100)
+        End While
+        Assert.Equal(esperado, Contenido(carpeta))
     End Sub
 
     Private Sub DobleClic(lista As ListBox)
@@ -109,5 +123,45 @@ Public Class Form1Tests
         DobleClic(carpetas)
         Assert.Equal({"no hay archivos ocultos en esta unidad E:\Recuperado"}, Mensajes)
         Assert.Equal("Imposible Calcular", Control("Label17").Text)
+    End Sub
+
+    <Fact>
+    Public Sub ScaneoRapido_RecuperaLoOcultoYBorraElVirus()
+        Dim oculta = "E:/" & ChrW(160)
+        Archivo(oculta & "/tarea.txt", 10) : Archivo(oculta & "/Fotos/f1.jpg", 10)
+        For Each virus In {"tarea.lnk", "autorun.inf", "Thumbs.db", "desktop.ini", "x.tmp", "Docs/otro.lnk"}
+            Archivo("E:/" & virus, 10)
+        Next
+        Archivo("E:/Docs/carta.txt", 10) : Archivo("E:/notas.txt", 10)
+        File.SetAttributes("E:/notas.txt", FileAttributes.ReadOnly)
+        ElegirUnidad("E:\")
+
+        Control("Button7").PerformClick()
+
+        Assert.Equal({"Se ha Desinfectado de Archivos dañinos la memoria E:\", "La Vacuna ha Finalizado con Exito"}, Mensajes)
+        Assert.True(Ventana.IsDisposed)
+        EsperarContenido("E:", {"Docs", "Docs/carta.txt", "Fotos", "Fotos/f1.jpg", "notas.txt", "tarea.txt"})
+        Assert.False(File.GetAttributes("E:/notas.txt").HasFlag(FileAttributes.ReadOnly))
+    End Sub
+
+    <Fact>
+    Public Sub Cancelar_DetieneLaCuentaAtras()
+        Directory.CreateDirectory("E:")
+        Using grande As New FileStream("E:/grande.bin", FileMode.Create)
+            grande.SetLength(300000000)
+        End Using
+        ElegirUnidad("E:\")
+
+        Control("Button7").PerformClick()
+        Dim limite = Now.AddSeconds(5)
+        While Control("Label14").Text <> "0:59" AndAlso Now < limite
+            Application.DoEvents()
+        End While
+        Assert.Equal("0:59", Control("Label14").Text)
+        Assert.False(Ventana.IsDisposed)
+
+        Control("Button8").PerformClick()
+        Assert.Equal("Se ha cancelado la accion", Mensajes.Last())
+        Assert.True(Ventana.IsDisposed)
     End Sub
 End Class
