@@ -60,14 +60,19 @@ Public Class Form1Tests
     ''' <summary>Shell returns before cmd.exe is done: waits for the drive to hold what is expected.</summary>
     Private Shared Sub EsperarContenido(carpeta As String, esperado As String())
         Dim limite = Now.AddSeconds(20)
-        While Not Contenido(carpeta).SequenceEqual(esperado) AndAlso Now < limite
+        While Not (Directory.Exists(carpeta) AndAlso Contenido(carpeta).SequenceEqual(esperado)) AndAlso Now < limite
             Threading.Thread.Sleep(100)
         End While
         Assert.Equal(esperado, Contenido(carpeta))
     End Sub
 
-    Private Sub DobleClic(lista As ListBox)
-        GetType(Control).GetMethod("OnMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lista, {New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)})
+    ''' <summary>Raises a control's event as a click would, even where the designer hides the control.</summary>
+    Private Sub Lanzar(nombre As String, evento As String, args As EventArgs)
+        GetType(Control).GetMethod(evento, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control(nombre), {args})
+    End Sub
+
+    Private Sub DobleClic(lista As String)
+        Lanzar(lista, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
     End Sub
 
     <Fact>
@@ -113,20 +118,22 @@ Public Class Form1Tests
         Dim carpetas As ListBox = Control("ListBox1")
         Dim docs As String = carpetas.Items(0)
         carpetas.SelectedIndex = 0
-        DobleClic(carpetas)
+        DobleClic("ListBox1")
         Assert.Equal(docs, Control("Label6").Text)
         Assert.Equal("1", Control("Label10").Text)
         Assert.Equal({"carta.txt"}, Nombres("ListBox4"))
         Assert.Equal(FormatNumber(2, 2) & " Kb", Control("Label17").Text)
 
         carpetas.SelectedIndex = -1
-        DobleClic(carpetas)
+        DobleClic("ListBox1")
         Assert.Equal({"no hay archivos ocultos en esta unidad E:\Recuperado"}, Mensajes)
         Assert.Equal("Imposible Calcular", Control("Label17").Text)
     End Sub
 
-    <Fact>
-    Public Sub ScaneoRapido_RecuperaLoOcultoYBorraElVirus()
+    Private Shared ReadOnly UnidadCurada As String() = {"Docs", "Docs/carta.txt", "Fotos", "Fotos/f1.jpg", "notas.txt", "tarea.txt"}
+
+    ''' <summary>Chooses a drive that the virus hit: files hidden in a folder named by a no-break space, its own files, a read-only file.</summary>
+    Private Sub ElegirUnidadInfectada()
         Dim oculta = "E:/" & ChrW(160)
         Archivo(oculta & "/tarea.txt", 10) : Archivo(oculta & "/Fotos/f1.jpg", 10)
         For Each virus In {"tarea.lnk", "autorun.inf", "Thumbs.db", "desktop.ini", "x.tmp", "Docs/otro.lnk"}
@@ -135,13 +142,36 @@ Public Class Form1Tests
         Archivo("E:/Docs/carta.txt", 10) : Archivo("E:/notas.txt", 10)
         File.SetAttributes("E:/notas.txt", FileAttributes.ReadOnly)
         ElegirUnidad("E:\")
+    End Sub
+
+    <Fact>
+    Public Sub ScaneoRapido_RecuperaLoOcultoYBorraElVirus()
+        ElegirUnidadInfectada()
 
         Control("Button7").PerformClick()
 
         Assert.Equal({"Se ha Desinfectado de Archivos dañinos la memoria E:\", "La Vacuna ha Finalizado con Exito"}, Mensajes)
         Assert.True(Ventana.IsDisposed)
-        EsperarContenido("E:", {"Docs", "Docs/carta.txt", "Fotos", "Fotos/f1.jpg", "notas.txt", "tarea.txt"})
+        EsperarContenido("E:", UnidadCurada)
         Assert.False(File.GetAttributes("E:/notas.txt").HasFlag(FileAttributes.ReadOnly))
+    End Sub
+
+    <Fact>
+    Public Sub ScaneoCompleto_CuraYRespaldaLaUnidadEnUnaCarpetaConFecha()
+        ' HORASRESPALDO reads Now as dd/MM/yyyy HH:mm:ss.
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        ElegirUnidadInfectada()
+        Dim fecha As Label = Control("Label2")
+
+        Lanzar("Button9", "OnClick", EventArgs.Empty)
+        Threading.Thread.CurrentThread.CurrentCulture = cultura
+
+        Assert.Equal({"Se ha Desinfectado de Archivos dañinos la memoria E:\", "La Vacuna Completa ha Finalizado con Exito"}, Mensajes)
+        Assert.True(Ventana.IsDisposed)
+        Assert.Matches("^\d{2}-\d{2}-\d{4}-\d{2}-\d{2}-\d{2}$", fecha.Text)
+        EsperarContenido("E:", UnidadCurada)
+        EsperarContenido("c:/RecuperadoDK/" & fecha.Text, UnidadCurada)
     End Sub
 
     <Fact>
