@@ -368,7 +368,7 @@ Salir:
         If (s / 1024) > 1024 * 1024 Then
             ST = FormatNumber((s / 1024 / 1024 / 1024), 2) & " Gb"
         End If
-        If (s / 1024) > 1099511627776 Then
+        If (s / 1024) > 1024 * 1024 * 1024 Then
             ST = FormatNumber((s / 1024 / 1024 / 1024 / 1024), 2) & " Tb"
         End If
         If Continuar = True Then
