@@ -349,14 +349,13 @@ Salir:
     End Sub
     Private Sub MedirFolder()
         Dim Continuar As Boolean
-        Dim Ruta2 As String = Ruta
         Continuar = False
         On Error GoTo Salir 'para que si presenta un ERROR ME MUESTRE EN EL MsgBox EL ERROR" ' Respaldo limpio
         Dim MEGASTOTAL As Double
-        ' Folder.Size from Scripting.FileSystemObject adds up every file below Ruta2, unlike the
+        ' Folder.Size from Scripting.FileSystemObject adds up every file below Ruta, unlike the
         ' top-level total in ENLISTAR. A failure here leaves Label17 at "Imposible Calcular".
         fso = CreateObject("Scripting.FileSystemObject")
-        f = fso.Getfolder(Ruta2)
+        f = fso.Getfolder(Ruta)
         s = f.size
         Continuar = True
         If (s / 1024) > 1024 Then
